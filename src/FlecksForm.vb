@@ -911,7 +911,7 @@ Class FlecksForm
 
 
     Private Sub Quit_Click(sender As Object, e As EventArgs) Handles Quit.Click
-        Finalize()
+        Close()
     End Sub
 
     ''' <summary>

@@ -226,4 +226,10 @@ Public Class FlecksTests
         Assert.Equal("Illegal move. Field is not empty.", Assert.Single(spel.Berichten))
     End Sub
 
+    <Fact>
+    Public Sub Stoppen_SluitHetVenster()
+        spel.Kies("Quit")
+        Assert.False(spel.Venster.Visible)
+    End Sub
+
 End Class
