@@ -154,6 +154,7 @@ Partial Class FlecksForm
         Me.MinimizeBox = False
         Me.Name = "FlecksForm"
         Me.SizeGripStyle = System.Windows.Forms.SizeGripStyle.Hide
+        Me.StartPosition = System.Windows.Forms.FormStartPosition.Manual
         Me.MenuStrip1.ResumeLayout(False)
         Me.MenuStrip1.PerformLayout()
         Me.ResumeLayout(False)

@@ -264,9 +264,10 @@ Class FlecksForm
         'Initialiseren van het tekenvlak en globale variabelen
         ZetKleuren(1)
 
-        ' The form does not keep what is drawn through CreateGraphics, so a repaint of the window
-        ' erases it.
-        Tekenvlak = Me.CreateGraphics()
+        ' Tekenvlak draws into a Bitmap that the form shows as its BackgroundImage, so a repaint of
+        ' the window keeps what is drawn.
+        BackgroundImage = New Bitmap(My.Computer.Screen.Bounds.Width, My.Computer.Screen.Bounds.Height)
+        Tekenvlak = Graphics.FromImage(BackgroundImage)
         Tekenvlak.SmoothingMode = Drawing2D.SmoothingMode.AntiAlias
 
         Dim BeginpuntStartStenenX As Single
@@ -797,6 +798,7 @@ Class FlecksForm
 
     Private Sub WisScherm()
         Tekenvlak.FillRectangle(KwastAchtergrond, 1, 1, Me.Width, Me.Height)
+        Invalidate()
     End Sub
 
     Private Sub InitNieuwSpelGrootte7()
@@ -892,6 +894,7 @@ Class FlecksForm
                 End If
             End If
         End If
+        Invalidate()
     End Sub
 
 
@@ -976,6 +979,7 @@ Class FlecksForm
     ''' </summary>
     Private Sub VoorbeeldenToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles VoorbeeldenToolStripMenuItem.Click
         ZetVoorbeeldOpScherm3()
+        Invalidate()
     End Sub
 
     Private Sub ZetVoorbeeldOpScherm1()

@@ -232,4 +232,16 @@ Public Class FlecksTests
         Assert.False(spel.Venster.Visible)
     End Sub
 
+    <Fact>
+    Public Sub Hertekenen_BordBlijftNaEenMelding()
+        spel.Kies("NewGame")
+        spel.Klik(1, 1)
+        Assert.Equal(Oranje, spel.PixelVeld(1, 1))
+        Assert.Equal(Turquoise, spel.Pixel(340, 98))
+        spel.Klik(1, 1)
+        Assert.Single(spel.Berichten)
+        Assert.Equal(Oranje, spel.PixelVeld(1, 1))
+        Assert.Equal(Turquoise, spel.Pixel(340, 98))
+    End Sub
+
 End Class
