@@ -1,7 +1,7 @@
 ''' <summary>
 ''' Bestuurt het echte FlecksForm zoals een speler: menu's kiezen, op het bord klikken en de
 ''' meldingen lezen. Een Windows Forms Timer sluit elke MsgBox die opengaat en onthoudt de titel
-''' en de tekst.
+''' en de tekst (Mono's MessageBox bewaart die in msgbox_text).
 ''' </summary>
 Friend Class Spel
     Implements IDisposable
