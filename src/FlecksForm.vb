@@ -244,6 +244,10 @@ Class FlecksForm
             KleurNaam(1) = "white" : KleurNaam(2) = "black"
         End If
 
+        If PenLijnen IsNot Nothing Then 'De pennen en kwasten van de vorige kleuren opruimen
+            PenLijnen.Dispose() : PenWit.Dispose() : PenZwart.Dispose() : penhighlight.Dispose()
+            KwastWit.Dispose() : KwastZwart.Dispose() : KwastHighlight.Dispose() : KwastAchtergrond.Dispose()
+        End If
         PenLijnen = New Pen(KleurLijnen)
         PenWit = New Pen(KleurWit)
         PenZwart = New Pen(KleurZwart)
@@ -265,7 +269,8 @@ Class FlecksForm
         ZetKleuren(1)
 
         ' Tekenvlak draws into a Bitmap that the form shows as its BackgroundImage, so a repaint of
-        ' the window keeps what is drawn.
+        ' the window keeps what is drawn. A colour switch runs this again, so the old ones are disposed.
+        If Tekenvlak IsNot Nothing Then Tekenvlak.Dispose() : BackgroundImage.Dispose()
         BackgroundImage = New Bitmap(My.Computer.Screen.Bounds.Width, My.Computer.Screen.Bounds.Height)
         Tekenvlak = Graphics.FromImage(BackgroundImage)
         Tekenvlak.SmoothingMode = Drawing2D.SmoothingMode.AntiAlias
