@@ -348,6 +348,7 @@ Class FlecksForm
             Next
         Next
         ZetNr = 1
+        fase = 1
         If ZwartBegint Then
             AanZet = zwart
             ZwartBegonnen = True

@@ -174,6 +174,9 @@ Public Class FlecksTests
         Assert.Equal("The player with turquoise has won.", Assert.Single(spel.Berichten))
         Assert.Equal(2, spel.Bord(6, 9))
         Assert.Equal(2, spel.Veld("AanZet"))
+        spel.Kies("NewGame")
+        spel.Pas()
+        Assert.Equal(0, spel.Bord(6, 7))
     End Sub
 
     <Fact>
