@@ -3,7 +3,7 @@ Partial Class FlecksForm
     Inherits System.Windows.Forms.Form
 
     Friend WithEvents MenuStrip1 As System.Windows.Forms.MenuStrip
-    Friend WithEvents BlaToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents GameToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents NewGame As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents AboutToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents OptionsToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
@@ -21,7 +21,7 @@ Partial Class FlecksForm
 
     Private Sub InitializeComponent()
         Me.MenuStrip1 = New System.Windows.Forms.MenuStrip()
-        Me.BlaToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
+        Me.GameToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
         Me.NewGame = New System.Windows.Forms.ToolStripMenuItem()
         Me.ToolStripSeparator1 = New System.Windows.Forms.ToolStripSeparator()
         Me.Quit = New System.Windows.Forms.ToolStripMenuItem()
@@ -41,20 +41,20 @@ Partial Class FlecksForm
         '
         'MenuStrip1
         '
-        Me.MenuStrip1.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.BlaToolStripMenuItem, Me.OptionsToolStripMenuItem, Me.AboutToolStripMenuItem})
+        Me.MenuStrip1.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.GameToolStripMenuItem, Me.OptionsToolStripMenuItem, Me.AboutToolStripMenuItem})
         Me.MenuStrip1.Location = New System.Drawing.Point(0, 0)
         Me.MenuStrip1.Name = "MenuStrip1"
         Me.MenuStrip1.Size = New System.Drawing.Size(1330, 28)
         Me.MenuStrip1.TabIndex = 2
         Me.MenuStrip1.Text = "MenuStrip1"
         '
-        'BlaToolStripMenuItem
+        'GameToolStripMenuItem
         '
-        Me.BlaToolStripMenuItem.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.NewGame, Me.ToolStripSeparator1, Me.Quit})
-        Me.BlaToolStripMenuItem.Name = "BlaToolStripMenuItem"
-        Me.BlaToolStripMenuItem.ShowShortcutKeys = False
-        Me.BlaToolStripMenuItem.Size = New System.Drawing.Size(60, 24)
-        Me.BlaToolStripMenuItem.Text = "&Game"
+        Me.GameToolStripMenuItem.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.NewGame, Me.ToolStripSeparator1, Me.Quit})
+        Me.GameToolStripMenuItem.Name = "GameToolStripMenuItem"
+        Me.GameToolStripMenuItem.ShowShortcutKeys = False
+        Me.GameToolStripMenuItem.Size = New System.Drawing.Size(60, 24)
+        Me.GameToolStripMenuItem.Text = "&Game"
         '
         'NewGame
         '
