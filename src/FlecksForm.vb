@@ -140,18 +140,18 @@ Class FlecksForm
         beginy = OorsprongBordY + x * VeldHoogte
         ' With zijde 7, field (1,1) is centred at x = 150+140+50-25 = 315 and y = 88+42 = 130.
         beginx = OorsprongBordX + zijde * OorsprongBordXVerschuiving + y * VeldBreedte - x * (VeldBreedte / 2)
-        Dim links, Midden, rechts, haut, MidB, MidO, laag As Integer
+        Dim links, Midden, rechts, hoog, MidB, MidO, laag As Integer
         links = beginx - VeldBreedte \ 2
         Midden = beginx
         rechts = beginx + VeldBreedte \ 2
-        haut = beginy - VeldHoogte \ 2 - 7
+        hoog = beginy - VeldHoogte \ 2 - 7
         MidB = beginy - VeldHoogte \ 2 + 7
         MidO = beginy + VeldHoogte \ 2 - 7
         laag = beginy + VeldHoogte \ 2 + 7
         Tekenvlak.DrawLine(kleur, links, MidB, links, MidO)
         Tekenvlak.DrawLine(kleur, rechts, MidB, rechts, MidO)
-        Tekenvlak.DrawLine(kleur, links, MidB, Midden, haut)
-        Tekenvlak.DrawLine(kleur, Midden, haut, rechts, MidB)
+        Tekenvlak.DrawLine(kleur, links, MidB, Midden, hoog)
+        Tekenvlak.DrawLine(kleur, Midden, hoog, rechts, MidB)
         Tekenvlak.DrawLine(kleur, links, MidO, Midden, laag)
         Tekenvlak.DrawLine(kleur, Midden, laag, rechts, MidO)
         Tekenvlak.DrawLine(kleur, rechts, MidO, rechts, MidO)
