@@ -82,7 +82,7 @@ Class FlecksForm
         LegaleZet(StartRijX, StartRijY, x, y)
         If FoutTekst = "" Then
             For i = 0 To afstand - 1
-                VulVakje(StartRijX + i * dx, StartRijY + i * dy, 0)
+                VulVakje(StartRijX + i * dx, StartRijY + i * dy, leeg)
                 VulVakje(StartRijX + (RijLengte + i) * dx, StartRijY + (RijLengte + i) * dy, AanZet)
             Next
             VolgendeZet()
@@ -159,15 +159,15 @@ Class FlecksForm
 
     Private Sub TekenCirkel(breedte As Integer, hoogte As Integer, straal As Integer, kleur As Integer)
         'kleur=0 is verwijderen van een cirkel
-        If kleur = 1 Then
+        If kleur = wit Then
             Tekenvlak.FillEllipse(KwastWit, breedte, hoogte, straal, straal)
-        ElseIf kleur = 2 Then
+        ElseIf kleur = zwart Then
             Tekenvlak.FillEllipse(KwastZwart, breedte, hoogte, straal, straal)
-        ElseIf kleur = 0 Then
+        ElseIf kleur = leeg Then
             ' Erasing covers one pixel beyond the stone on each side to remove its antialiased
             ' edge.
             Tekenvlak.FillEllipse(KwastAchtergrond, breedte - 1, hoogte - 1, straal + 2, straal + 2)
-        ElseIf kleur = 3 Then
+        ElseIf kleur = highlight Then
             Tekenvlak.FillEllipse(KwastHighlight, breedte, hoogte, straal, straal)
         End If
     End Sub
@@ -182,10 +182,10 @@ Class FlecksForm
     Private Sub Evalueer()
         For x = 1 To zijde * 2
             For y = 1 To zijde * 2
-                Evaluatie(x, y) = 0
+                Evaluatie(x, y) = leeg
             Next
         Next
-        If AanZet = 2 Then
+        If AanZet = zwart Then
             For i = 1 To zijde \ 2
                 RecursieZwart(1, i + 1)
             Next
@@ -280,7 +280,7 @@ Class FlecksForm
         BeginpuntStartStenenX = OorsprongIndicatorX + 40
         BeginpuntStartStenenY = OorsprongIndicatorY
 
-        AanZet = 1 '1 is wits beurt, 2 is zwart
+        AanZet = wit '1 is wits beurt, 2 is zwart
         AantalStartStenen(5) = 2
         AantalStartStenen(7) = 4
         AantalStartStenen(9) = 6
@@ -383,9 +383,7 @@ Class FlecksForm
         Dim DifY, DifX As Integer
 
         rX = OorsprongIndicatorX + 10
-        ' 42 must stay equal to VeldHoogte, which TekenStartstenenOpScherm uses for the same
-        ' panel, or the erase misses the stones.
-        rY = OorsprongStartStenenY + zijde * 42
+        rY = OorsprongStartStenenY + zijde * VeldHoogte
         DifX = VeldBreedte / 5
         DifY = VeldBreedte / 5
         If AanZet = Wit Then
@@ -648,7 +646,7 @@ Class FlecksForm
         ' The second operand is True exactly when the player to move is the one who began. That
         ' player's first start stone must touch one of the six edges: x = 1, y = 1, x = 2*zijde-1,
         ' y = 2*zijde-1, y-x = zijde-1 or x-y = zijde-1.
-        If ZetNr = 1 And (Not (AanZet = 1)) = ZwartBegonnen Then
+        If ZetNr = 1 And (Not (AanZet = wit)) = ZwartBegonnen Then
             FoutStartSteenTekst = "First stone must be put on the edge of the board."
             If x = 1 Then FoutStartSteenTekst = ""
             If y - x = zijde - 1 Then FoutStartSteenTekst = ""
@@ -766,7 +764,7 @@ Class FlecksForm
 
         'Het pijltje ervoorheen
         PijlX = OorsprongIndicatorX
-        If AanZet = 1 Then
+        If AanZet = wit Then
             'Wit is aan zet
             Tekenvlak.DrawLine(Pens.Black, PijlX + 10, 143, PijlX + 30, 143)
             Tekenvlak.DrawLine(Pens.Black, PijlX + 30, 143, PijlX + 30 - 8.0F, 135)
@@ -788,7 +786,7 @@ Class FlecksForm
     Private Sub RecursieZwart(x As Integer, y As Integer)
         'Looks if the board is connected from bottomleft to topright
         If InBord(x, y) And Evaluatie(x, y) <> zwart And Bord(x, y) = zwart Then
-            Evaluatie(x, y) = 2
+            Evaluatie(x, y) = zwart
             If x = zijde * 2 - 1 And y >= (zijde * 2 - 1) - zijde \ 2 Then gewonnen = -1
             If y = (zijde * 2 - 1) And x >= zijde Then gewonnen = -1
 
