@@ -275,11 +275,6 @@ Class FlecksForm
         Tekenvlak = Graphics.FromImage(BackgroundImage)
         Tekenvlak.SmoothingMode = Drawing2D.SmoothingMode.AntiAlias
 
-        Dim BeginpuntStartStenenX As Single
-        Dim BeginpuntStartStenenY As Single
-        BeginpuntStartStenenX = OorsprongIndicatorX + 40
-        BeginpuntStartStenenY = OorsprongIndicatorY
-
         AanZet = wit '1 is wits beurt, 2 is zwart
         AantalStartStenen(5) = 2
         AantalStartStenen(7) = 4
@@ -834,13 +829,10 @@ Class FlecksForm
     Private Sub FlecksForm_MouseDown(sender As Object, e As MouseEventArgs) Handles Me.MouseDown
 
         'X-waarde en Y-waarde van je klik worden bepaald met de bijbehorende pixel-coördinaten
-        Dim px, qy As Single
         Dim exactx, exacty As Single
         Dim schermX, schermY As Integer
-        px = e.X
-        qy = e.Y
-        schermX = px
-        schermY = qy
+        schermX = e.X
+        schermY = e.Y
         ' Rows are VeldHoogte apart and each row shifts half a field left, so the unrounded row
         ' undoes that shift before dividing by VeldBreedte.
         exactx = (schermY - OorsprongBordY) / VeldHoogte
