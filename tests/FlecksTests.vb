@@ -1,7 +1,7 @@
 <Assembly: CollectionBehavior(DisableTestParallelization:=True)>
 
 ''' <summary>
-''' Eén test per taak uit JOBS.md, daarna de regels en foutmeldingen waarop die taken steunen.
+''' Eén test per taak van het spel, daarna de regels en foutmeldingen waarop die taken steunen.
 ''' </summary>
 Public Class FlecksTests
     Implements IDisposable
